@@ -425,7 +425,7 @@ UninstallBCMod_Error:
         If gstrBCModPath <> "" Then
             fraProgress.Visible = True
             fraProgress.Refresh()
-            lstFileSelect.Path = Mid(gstrBCModPath, 1, InStrRev(gstrBCModPath, "\"))
+            lstFileSelect.Path = System.IO.Path.GetDirectoryName(gstrBCModPath)
             DelayAction.Enabled = True
             If InStr(gstrBCModPath, "Open") Then
 
@@ -496,12 +496,12 @@ UninstallBCMod_Error:
             GoTo dlgFileOpen_Exit
         End If
 
-        lstFileSelect.Path = Mid(dlgFileOpen.FileName, 1, InStrRev(dlgFileOpen.FileName, "\"))
+        lstFileSelect.Path = System.IO.Path.GetDirectoryName(dlgFileOpen.FileName)
         SaveSetting("BC-Mod Installer", "Settings", "BC-Mod_LastPath", lstFileSelect.Path)
 
         For intFileNo = 0 To lstFileSelect.Items.Count - 1
 
-            If CStr(lstFileSelect.Items(intFileNo)) = Mid(dlgFileOpen.FileName, InStrRev(dlgFileOpen.FileName, "\") + 1) Then
+            If CStr(lstFileSelect.Items(intFileNo)) = System.IO.Path.GetFileName(dlgFileOpen.FileName) Then
                 lstFileSelect.SetSelected(intFileNo, True)
             End If
 
@@ -662,7 +662,7 @@ dlgFileOpen_Exit:
 
         Try
             strRoot = System.IO.Path.GetFullPath(strBase & "\")
-            If Not strRoot.EndsWith("\") Then strRoot = strRoot & "\"
+            If Not strRoot.EndsWith(System.IO.Path.DirectorySeparatorChar) Then strRoot = strRoot & System.IO.Path.DirectorySeparatorChar
             strFull = System.IO.Path.GetFullPath(strTarget)
             Return strFull.StartsWith(strRoot, System.StringComparison.OrdinalIgnoreCase)
         Catch
