@@ -38,10 +38,16 @@ Friend Class frmHelp
     Private Shared m_InitializingDefInstance As Boolean
 
 	Private Sub lblWeb_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblWeb.Click
+		' Under Mono the Declare's copy-back of a vbNullString argument throws once the shell has the
+		' request; the request is made all the same.
+		On Error Resume Next
 		GotoWeb()
 	End Sub
 
 	Private Sub lblEmail_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblEmail.Click
+		' Under Mono the Declare's copy-back of a vbNullString argument throws once the shell has the
+		' request; the request is made all the same.
+		On Error Resume Next
 		SendEmail()
 	End Sub
 
