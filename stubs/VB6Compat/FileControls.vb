@@ -127,7 +127,7 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
             Next
         End Sub
 
-        ''' <summary>Setting a path selects the drive that holds it (the longest root it starts with).</summary>
+        ''' <summary>Setting a path selects the drive that holds it (the longest root it starts with), or none.</summary>
         Public Property Drive() As String
             Get
                 Return CStr(SelectedItem)
@@ -138,7 +138,7 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
                 For Each strDrive As String In Items
                     If strPath.StartsWith(strDrive, System.StringComparison.OrdinalIgnoreCase) AndAlso (strBest Is Nothing OrElse strDrive.Length > strBest.Length) Then strBest = strDrive
                 Next
-                If strBest IsNot Nothing Then SelectedItem = strBest
+                If strBest Is Nothing Then SelectedIndex = -1 Else SelectedItem = strBest
             End Set
         End Property
 
