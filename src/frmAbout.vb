@@ -39,7 +39,7 @@ Friend Class frmAbout
 
 	Private Sub frmAbout_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 		lblTitle.Text = CType(System.Attribute.GetCustomAttribute(GetType(frmAbout).Assembly, GetType(System.Reflection.AssemblyTitleAttribute)), System.Reflection.AssemblyTitleAttribute).Title
-		lblVersion.Text = "VERSION " & gstrVersion
+		lblVersion.Text = gstrVersion
 	End Sub
 
 	Private Sub frmAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Click, lblTitle.Click, lblVersion.Click

@@ -43,9 +43,9 @@ Partial Class frmHelp
         Me.lblWeb.BackColor = System.Drawing.Color.Silver
         Me.lblWeb.Font = New System.Drawing.Font("Swiss911 XCm BT", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblWeb.ForeColor = System.Drawing.Color.Black
-        Me.lblWeb.Location = New System.Drawing.Point(24, 80)
+        Me.lblWeb.Location = New System.Drawing.Point(8, 80)
         Me.lblWeb.Name = "lblWeb"
-        Me.lblWeb.Size = New System.Drawing.Size(128, 30)
+        Me.lblWeb.Size = New System.Drawing.Size(144, 30)
         Me.lblWeb.TabIndex = 1
         Me.lblWeb.Text = "ONLINE HELP"
         Me.lblWeb.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -55,9 +55,9 @@ Partial Class frmHelp
         Me.lblEmail.BackColor = System.Drawing.Color.Silver
         Me.lblEmail.Font = New System.Drawing.Font("Swiss911 XCm BT", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblEmail.ForeColor = System.Drawing.Color.Black
-        Me.lblEmail.Location = New System.Drawing.Point(168, 80)
+        Me.lblEmail.Location = New System.Drawing.Point(160, 80)
         Me.lblEmail.Name = "lblEmail"
-        Me.lblEmail.Size = New System.Drawing.Size(128, 30)
+        Me.lblEmail.Size = New System.Drawing.Size(144, 30)
         Me.lblEmail.TabIndex = 2
         Me.lblEmail.Text = "E-MAIL SUPPORT"
         Me.lblEmail.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -69,7 +69,7 @@ Partial Class frmHelp
         Me.lblClose.ForeColor = System.Drawing.Color.Black
         Me.lblClose.Location = New System.Drawing.Point(312, 80)
         Me.lblClose.Name = "lblClose"
-        Me.lblClose.Size = New System.Drawing.Size(128, 30)
+        Me.lblClose.Size = New System.Drawing.Size(144, 30)
         Me.lblClose.TabIndex = 3
         Me.lblClose.Text = "CLOSE"
         Me.lblClose.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
