@@ -20,6 +20,19 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub DraggingTheMenuMovesTheMainWindow()
+        Call New GameFolder().Run("", GetType(MenuTests), NameOf(DragTheMenu))
+    End Sub
+
+    Public Shared Sub DragTheMenu()
+        Dim start As Point = frmMain.DefInstance.Location
+        Raise(frmMainMenu.DefInstance, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 100, 50, 0))
+        Raise(frmMainMenu.DefInstance, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 110, 45, 0))
+        Raise(frmMainMenu.DefInstance, "OnMouseUp", Mouse())
+        Assert.Equal(New Point(start.X + 10, start.Y - 5), frmMain.DefInstance.Location)
+    End Sub
+
+    <Fact>
     Public Sub HelpButtonsReachTheShellAndTheLogoShowsAbout()
         Dim strOutput As String = New GameFolder().Run("", GetType(MenuTests), NameOf(UseHelpThenAbout))
         Assert.Contains("ShellExecute: (default) " & strURL, strOutput)
