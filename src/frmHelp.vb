@@ -45,8 +45,7 @@ Friend Class frmHelp
 	End Sub
 
 	Private Sub lblEmail_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblEmail.Click
-		' Under Mono the Declare's copy-back of a vbNullString argument throws once the shell has the
-		' request; the request is made all the same.
+		' As in lblWeb_Click.
 		On Error Resume Next
 		SendEmail()
 	End Sub
