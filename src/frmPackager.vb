@@ -585,6 +585,8 @@ dlgFileOpen_Exit:
 
     Private Sub lstBCMod_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lstBCMod.MouseDown
 
+        'A press on a row not yet selected lets the list select it (lstBCMod_MouseUp writes it out); a press on the selected rows drags them.
+        If lstBCMod.GetItemAt(e.X, e.Y) Is Nothing OrElse Not lstBCMod.GetItemAt(e.X, e.Y).Selected Then Exit Sub
         lstBCMod.DoDragDrop(dobjFileData, DragDropEffects.All)
 
     End Sub

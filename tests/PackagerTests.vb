@@ -126,25 +126,46 @@ Public Class PackagerTests
     End Function
 
     <Fact>
-    Public Sub ReleasingTheMouseOnFileRowsWritesThemForDragging()
+    Public Sub ClickingFileRowsWritesThemForDragging()
         Dim folder As New GameFolder()
         folder.Package("Foo", "\scripts\Custom\Ships\Foo.py", "foo", "\data\Foo.txt", "text")
         folder.SetSetting("BC-Mod_LastPath", GameFolder.WinPath(folder.Mods))
-        folder.Run("", GetType(PackagerTests), NameOf(DragFooPy))
+        folder.Run("", GetType(PackagerTests), NameOf(ClickFooPyCtrlClickFooTxtThenDrag))
     End Sub
 
-    Public Shared Sub DragFooPy()
+    Public Shared Sub ClickFooPyCtrlClickFooTxtThenDrag()
         Dim strTemp As String = Microsoft.VisualBasic.Compatibility.VB6.GetPath() & "\Temp"
+        Dim dropped As String() = Nothing
         If Directory.Exists(strTemp) Then Directory.Delete(strTemp, True)
         ClickOn(frmMainMenu.DefInstance.lblInstall)
         Choose("Foo.BCMod")
-        frmPackager.DefInstance.lstBCMod.Items(0).Selected = True
-        Raise(frmPackager.DefInstance.lstBCMod, "OnMouseUp", Mouse())
-        Dim dragged As DataObject = CType(FieldOf(frmPackager.DefInstance, "dobjFileData"), DataObject)
-        Assert.Equal({strTemp & "\scripts\Custom\Ships\Foo.py"}, CType(dragged.GetData(DataFormats.FileDrop), String()))
+        WaitUntil(Function() Not frmPackager.DefInstance.Load_Timer.Enabled)
+        MouseOnRow(0, "click 1")
+        WaitUntil(Function() File.Exists(strTemp & "\scripts\Custom\Ships\Foo.py"))
+        Assert.Equal({strTemp & "\scripts\Custom\Ships\Foo.py"}, Dragged())
         Assert.Equal("foo", File.ReadAllText(strTemp & "\scripts\Custom\Ships\Foo.py"))
         Assert.False(File.Exists(strTemp & "\data\Foo.txt"))
+        MouseOnRow(1, "keydown ctrl sleep 0.5 click 1 sleep 0.5 keyup ctrl")
+        WaitUntil(Function() File.Exists(strTemp & "\data\Foo.txt"))
+        Assert.Equal({strTemp & "\scripts\Custom\Ships\Foo.py", strTemp & "\data\Foo.txt"}, Dragged())
+        Assert.Equal("text", File.ReadAllText(strTemp & "\data\Foo.txt"))
+        AddHandler frmPackager.DefInstance.lstBCMod.DragEnter, Sub(s, e) dropped = CType(e.Data.GetData(DataFormats.FileDrop), String())
+        MouseOnRow(0, "mousedown 1 sleep 0.5 mousemove_relative 5 10 sleep 0.5 mousemove_relative 5 10 sleep 0.5 mouseup 1")
+        WaitUntil(Function() dropped IsNot Nothing)
+        Assert.Equal(Dragged(), dropped)
     End Sub
+
+    ''' <summary>Points the real mouse (xdotool on the display) at a row of FILE/PATH and does the actions there while the program runs.</summary>
+    Private Shared Sub MouseOnRow(ByVal intRow As Integer, ByVal strActions As String)
+        Dim row As Rectangle = frmPackager.DefInstance.lstBCMod.Items(intRow).Bounds
+        Dim at As Point = frmPackager.DefInstance.lstBCMod.PointToScreen(New Point(row.Left + 10, row.Top + row.Height \ 2))
+        Dim xdotool As Process = Process.Start("xdotool", "mousemove " & at.X & " " & at.Y & " " & strActions)
+        WaitUntil(Function() xdotool.HasExited)
+    End Sub
+
+    Private Shared Function Dragged() As String()
+        Return CType(CType(FieldOf(frmPackager.DefInstance, "dobjFileData"), DataObject).GetData(DataFormats.FileDrop), String())
+    End Function
 
     Private Shared Function ShipTable(ByVal ParamArray strNames() As String) As String
         Return Join(strNames.Select(Function(s) s & vbTab & s & " text" & vbTab).ToArray(), vbLf)
