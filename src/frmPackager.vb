@@ -285,7 +285,7 @@ lblInstall_Click_Error:
 
     Private Sub UninstallBCMod()
 
-        On Error Resume Next
+        On Error GoTo UninstallBCMod_Error
 
         Dim intHeadStart As Integer
         Dim intHeadEnd As Integer
@@ -323,6 +323,7 @@ lblInstall_Click_Error:
             intDataEnd = (InStr(intDataStart, gstrUnBCModData, "===Next File===") - 2)
             If intHeadEnd = 0 Then Exit Do
             strFile = Mid(gstrUnBCModHeader, intHeadStart, intHeadEnd - intHeadStart)
+            If Not IsInsideFolder(gstrGamePath, strFile) Then Err.Raise(5)
             strData = Mid(gstrUnBCModData, intDataStart, intDataEnd - intDataStart)
 
             lblFile.Text = UCase(strFile)

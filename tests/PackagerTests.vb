@@ -118,6 +118,11 @@ Public Class PackagerTests
         Dim strOutput As String = folder.Run(GameFolder.WinPath(folder.Game) & "\Uninstall BC-Mods\Bar.UnBCMod", Nothing, Nothing, "lblYesToAll")
         Assert.Contains("DIALOG dlgYesNoAll: FILE README.TXT IS A SHARED FILE!!!", strOutput)
         Assert.Equal(before, Snapshot(folder))
+        File.WriteAllText(Path.Combine(folder.Root, "other.txt"), "another game's file")
+        File.WriteAllText(Path.Combine(folder.Mods, "Other.UnBCMod"), "Another game's record" & vbCrLf & vbCrLf & GameFolder.WinPath(Path.Combine(folder.Root, "other.txt")) & vbCrLf & ";" & vbCrLf & "***Not Shared***" & vbCrLf & "===Next File===" & vbCrLf)
+        strOutput = folder.Run(GameFolder.WinPath(Path.Combine(folder.Mods, "Other.UnBCMod")), Nothing, Nothing, "OK")
+        Assert.Contains("An Error Occured while trying to extract!", strOutput)
+        Assert.Equal("another game's file", File.ReadAllText(Path.Combine(folder.Root, "other.txt")))
     End Sub
 
     ''' <summary>Each file of the game folder with its text.</summary>
