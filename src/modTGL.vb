@@ -74,25 +74,24 @@ Module modTGL
 			
 			shipTGL.Strings.Add(Strings.Name, Strings.Data, Strings.MediaFilename)
 			
-			' Ships.TGL is saved before the quick-battle entry is read, so a failure there leaves
-			' Ships.TGL already changed.
-			shipTGL.Update(shipTGL.Filename)
-			
+			' Ships.TGL is saved only once the quick-battle entry is found, so a failure leaves both
+			' tables unchanged.
 			Strings = TGL.Strings.Lookup("QB" & strTGLName)
 			
 			' Mid from 3 drops the "QB" prefix, so "QBFoo" is stored as "Foo".
 			quickBattleTGL.Strings.Add(Mid(Strings.Name, 3), Strings.Data, Strings.MediaFilename)
 			
+			shipTGL.Update(shipTGL.Filename)
 			quickBattleTGL.Update(quickBattleTGL.Filename)
 		Else
 			Strings = TGL.Strings.Lookup(strTGLName)
 			shipTGL.Strings.Remove((Strings.Name))
 			Strings = TGL.Strings.Lookup(strTGLName & " Description")
 			shipTGL.Strings.Remove((Strings.Name))
-			shipTGL.Update(shipTGL.Filename)
 			Strings = TGL.Strings.Lookup("QB" & strTGLName)
 			
 			quickBattleTGL.Strings.Remove((Mid(Strings.Name, 3)))
+			shipTGL.Update(shipTGL.Filename)
 			quickBattleTGL.Update(quickBattleTGL.Filename)
 			AddShipTGL = True
 			

@@ -200,6 +200,9 @@ Public Class PackagerTests
         Dim strOutput As String = folder.Run(folder.Package("Foo", "\ShipTGLs\Foo.TGL", ShipTable("Foo", "QBFoo")), Nothing, Nothing, "OK")
         Assert.Contains("DIALOG MessageBoxForm: Your Foo file is not Valid with BCMI .NET, Please make a new one!", strOutput)
         Assert.Equal({"Galaxy"}, Entries(folder, "\data\TGL\Ships.TGL"))
+        strOutput = folder.Run(folder.Package("Bar", "\ShipTGLs\Bar.TGL", ShipTable("Bar", "Bar Description")), Nothing, Nothing, "OK")
+        Assert.Contains("DIALOG MessageBoxForm: Your Bar file is not Valid with BCMI .NET, Please make a new one!", strOutput)
+        Assert.Equal({"Galaxy"}, Entries(folder, "\data\TGL\Ships.TGL"))
     End Sub
 
 End Class
