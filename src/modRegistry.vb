@@ -48,8 +48,9 @@ Module modRegistry
 			' %LOpen puts "Open" straight after the file path inside the quotes, so the argument
 			' becomes, for example, C:\Mods\A.BCModOpen.
 			.CreateSubKey("Shell\Open BC-Mod\Command").SetValue("", Chr(34) & VB6.GetPath() & "\BC-Mod Installer.exe" & Chr(34) & " " & Chr(34) & "%LOpen" & Chr(34))
-			' This runs after the new verbs are written and removes only the Shell\Open subtree.
-			.DeleteSubKeyTree("Shell\Open")
+			' This runs after the new verbs are written and removes only the Shell\Open subtree, if
+			' there is one.
+			.DeleteSubKeyTree("Shell\Open", False)
 			.Close()
 		End With
 		
@@ -94,6 +95,7 @@ Module modRegistry
 			' An empty string value is reported the same as a missing one. A non-empty ErrInfo
 			' passed in is kept.
 			If ErrInfo = "" And MyValue = "" Then ErrInfo = "No value found for requested registry key"
+			If Not MyKey Is Nothing Then MyKey.Close()
 		End Try
 		
 		RegValue = MyValue

@@ -23,6 +23,7 @@ Public Class StartTests
         Assert.False(frmMain.DefInstance.PanelTop.Visible)
         Assert.False(gblnSfx_Enabled)
         Assert.True(gblnIsBCFolder)
+        CreateFileType()
     End Sub
 
     <Fact>
