@@ -201,10 +201,11 @@ Friend Class frmOptions
 		strFolder = GetSetting("BC-Mod Installer", "Settings", "GamePath", "C:\")
 		
 		' Only an explicitly stored empty path lands here, since a missing key yields "C:\". The
-		' custom folder is forced and the default option is disabled.
+		' custom folder is forced, with its own label, and the default option is disabled.
 		If strFolder = "" Then
 			rdoFolder2.Checked = True
 			rdoFolder1.Enabled = False
+			Exit Sub
 		Else
 			lstDrive.Drive = strFolder
 			lstDir.Path = strFolder
