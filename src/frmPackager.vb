@@ -151,8 +151,7 @@ Friend Class frmPackager
                             End If
                         End If
 
-                        strBCDatabase = strTempString & vbNewLine
-                        fsoTempFile.Write(strBCDatabase)
+                        fsoTempFile.Write(strTempString & vbNewLine)
                         intHeadStart = intHeadEnd + 2
                     Loop
                     fsoTempFile.Write(";" & vbNewLine)
@@ -491,7 +490,7 @@ UninstallBCMod_Error:
         dlgFileOpen.Title = "Open a BC-Mod File"
         dlgFileOpen.RestoreDirectory = True
 
-        dlgFileOpen.ShowDialog()
+        If dlgFileOpen.ShowDialog() = DialogResult.Cancel Then GoTo dlgFileOpen_Exit
 
         If dlgFileOpen.FileName = "" Then
             GoTo dlgFileOpen_Exit
@@ -586,8 +585,9 @@ dlgFileOpen_Exit:
 
     Private Sub lstBCMod_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lstBCMod.MouseDown
 
-        'A press on a row not yet selected lets the list select it (lstBCMod_MouseUp writes it out); a press on the selected rows drags them.
+        'A press on a row not yet selected lets the list select it (lstBCMod_MouseUp writes it out); a press on the selected rows writes them out afresh and drags them.
         If lstBCMod.GetItemAt(e.X, e.Y) Is Nothing OrElse Not lstBCMod.GetItemAt(e.X, e.Y).Selected Then Exit Sub
+        lstBCMod_MouseUp(sender, e)
         lstBCMod.DoDragDrop(dobjFileData, DragDropEffects.All)
 
     End Sub
@@ -648,7 +648,7 @@ dlgFileOpen_Exit:
 
         Files = CType(e.Data.GetData(DataFormats.FileDrop, False), String())
 
-        MsgBox(Files)
+        MsgBox(Join(Files, vbNewLine))
         For intFileNo = 0 To Files.Length - 1
 
             lstFileSelect.Items.Add(Files(intFileNo))
