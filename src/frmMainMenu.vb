@@ -70,7 +70,7 @@ Friend Class frmMainMenu
 				lblDigits(y).Text = CStr(x)
 				' The sound plays only when label 0 changes, so there is at most one beep per
 				' tick.
-				If y = 0 Then PlaySound(Support.GetPath & "\Sfx\BackgroundBeep.wav", 0, &H20011)
+				If y = 0 Then PlaySound(Support.GetPath & "\Sfx\BackgroundBeep.wav", 0, SND_FILENAME Or SND_NOSTOP Or SND_ASYNC)
 			End If
 		Next y
 		' The status label of the screen named by gstrForm toggles on every tick, so one blink
@@ -102,7 +102,7 @@ Friend Class frmMainMenu
 	
 	Private Sub lblExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblExit.Click
 		Panel.Visible = False
-		PlaySound(Support.GetPath & "\Sfx\ShutDown.wav", 0, &H20000)
+		PlaySound(Support.GetPath & "\Sfx\ShutDown.wav", 0, SND_FILENAME)
 		End
 	End Sub
 	
@@ -115,7 +115,7 @@ Friend Class frmMainMenu
 	End Sub
 	
 	Private Sub lblMinimize_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblMinimize.Click
-		PlaySound(Support.GetPath & "\Sfx\ErrorBeep.wav", 0, &H20001)
+		PlaySound(Support.GetPath & "\Sfx\ErrorBeep.wav", 0, SND_FILENAME Or SND_ASYNC)
 		frmMain.DefInstance.WindowState = System.Windows.Forms.FormWindowState.Minimized
 		Panel.Visible = False
 	End Sub
@@ -141,7 +141,7 @@ Friend Class frmMainMenu
 	End Sub
 	
 	Private Sub lblOptions_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblOptions.Click
-		PlaySound(Support.GetPath & "\Sfx\Execute.wav", 0, &H20001)
+		PlaySound(Support.GetPath & "\Sfx\Execute.wav", 0, SND_FILENAME Or SND_ASYNC)
 		frmMainMenu.DefInstance.lblTitle.Text = "OPTIONS"
 		frmOptions.DefInstance.Show()
 		frmOptions.DefInstance.BringToFront()
@@ -159,7 +159,7 @@ Friend Class frmMainMenu
 	End Sub
 	
 	Private Sub lblInstall_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblInstall.Click
-		PlaySound(Support.GetPath & "\Sfx\Execute.wav", 0, &H20001)
+		PlaySound(Support.GetPath & "\Sfx\Execute.wav", 0, SND_FILENAME Or SND_ASYNC)
 		frmMainMenu.DefInstance.lblTitle.Text = "BC-MOD"
 		frmPackager.DefInstance.Show()
 		frmPackager.DefInstance.BringToFront()

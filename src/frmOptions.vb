@@ -32,11 +32,11 @@ Friend Class frmOptions
 #End Region
 	
 	Private Sub chkSoundFX_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkSoundFX.CheckStateChanged
-		modBCMI.PlaySound(VB6.GetPath & "\Sfx\Click.wav", 0, 131089)
+		modBCMI.PlaySound(VB6.GetPath & "\Sfx\Click.wav", 0, SND_FILENAME Or SND_NOSTOP Or SND_ASYNC)
 	End Sub
 	
 	Private Sub lblExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblExit.Click
-		modBCMI.PlaySound(VB6.GetPath & "\Sfx\Click.wav", 0, 131089)
+		modBCMI.PlaySound(VB6.GetPath & "\Sfx\Click.wav", 0, SND_FILENAME Or SND_NOSTOP Or SND_ASYNC)
 		Me.Close()
 	End Sub
 	
@@ -102,7 +102,7 @@ Friend Class frmOptions
 		' The chosen folder becomes the working game path in either mode.
 		gstrGamePath = strFolder
 		
-		PlaySound(VB6.GetPath & "\Sfx\ModComplete.wav", 0, 131072)
+		PlaySound(VB6.GetPath & "\Sfx\ModComplete.wav", 0, SND_FILENAME)
 		LoadSettings()
 		Me.Close()
 		
@@ -175,14 +175,14 @@ Friend Class frmOptions
 	End Sub
 
 	Private Sub lstDir_Change(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lstDir.Change
-		modBCMI.PlaySound(VB6.GetPath & "\Sfx\Click.wav", 0, 131089)
+		modBCMI.PlaySound(VB6.GetPath & "\Sfx\Click.wav", 0, SND_FILENAME Or SND_NOSTOP Or SND_ASYNC)
 	End Sub
 	
 	Private Sub lstDrive_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lstDrive.SelectedIndexChanged
 		
 		On Error Resume Next
 		
-		modBCMI.PlaySound(VB6.GetPath & "\Sfx\Click.wav", 0, 131089)
+		modBCMI.PlaySound(VB6.GetPath & "\Sfx\Click.wav", 0, SND_FILENAME Or SND_NOSTOP Or SND_ASYNC)
 		' The drive text can carry a volume label after the letter, so only the first two
 		' characters plus a backslash form the root path.
 		lstDir.Path = VB.Left(lstDrive.Drive, 2) & "\"
@@ -191,7 +191,7 @@ Friend Class frmOptions
 
 	Private Sub rdoFolder1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdoFolder1.CheckedChanged
 		
-		modBCMI.PlaySound(VB6.GetPath & "\Sfx\Click.wav", 0, 131089)
+		modBCMI.PlaySound(VB6.GetPath & "\Sfx\Click.wav", 0, SND_FILENAME Or SND_NOSTOP Or SND_ASYNC)
 		lstDir.Enabled = False
 		lstDrive.Enabled = False
 		lstDir.BackColor = System.Drawing.Color.FromArgb(40, 0, 0)
@@ -252,7 +252,7 @@ Friend Class frmOptions
 	
 	Private Sub lblLeft_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblLeft.MouseUp
 		
-		modBCMI.PlaySound(VB6.GetPath & "\Sfx\Click.wav", 0, 131089)
+		modBCMI.PlaySound(VB6.GetPath & "\Sfx\Click.wav", 0, SND_FILENAME Or SND_NOSTOP Or SND_ASYNC)
 		Scroll_Timer.Enabled = False
 		
 	End Sub
@@ -272,7 +272,7 @@ Friend Class frmOptions
 	
 	Private Sub lblRight_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblRight.MouseUp
 		
-		modBCMI.PlaySound(VB6.GetPath & "\Sfx\Click.wav", 0, 131089)
+		modBCMI.PlaySound(VB6.GetPath & "\Sfx\Click.wav", 0, SND_FILENAME Or SND_NOSTOP Or SND_ASYNC)
 		Scroll_Timer.Enabled = False
 		
 	End Sub
@@ -284,10 +284,10 @@ Friend Class frmOptions
 	''' </summary>
 	Private Sub Scroll_Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Scroll_Timer.Tick
 		If CDbl(m_strTrans) < 1 Or CDbl(m_strTrans) >= 90 Then
-			modBCMI.PlaySound(VB6.GetPath & "\Sfx\ErrorBeep.wav", 0, 131088)
+			modBCMI.PlaySound(VB6.GetPath & "\Sfx\ErrorBeep.wav", 0, SND_FILENAME Or SND_NOSTOP)
 			Scroll_Timer.Enabled = False
 		Else
-			modBCMI.PlaySound(VB6.GetPath & "\Sfx\Scroll.wav", 0, 131089)
+			modBCMI.PlaySound(VB6.GetPath & "\Sfx\Scroll.wav", 0, SND_FILENAME Or SND_NOSTOP Or SND_ASYNC)
 			Select Case m_strDirect
 				Case "Left"
 					m_strTrans = CDbl(m_strTrans) - 1

@@ -67,7 +67,7 @@ Friend Class frmPackager
                 gstrBCModPath = ""
                 Close()
             Else
-                PlaySound(Support.GetPath() & "\Sfx\ShutDown.wav", 0, 131072)
+                PlaySound(Support.GetPath() & "\Sfx\ShutDown.wav", 0, SND_FILENAME)
                 End
             End If
         End If
@@ -108,8 +108,8 @@ Friend Class frmPackager
 
         For intFileNo = 0 To lstFileSelect.Items.Count - 1
             If lstFileSelect.GetSelected(intFileNo) = True Then
-                PlaySound(Support.GetPath() & "\Sfx\CommandBeep.wav", 0, 131072)
-                PlaySound(Support.GetPath() & "\Sfx\Scroll.wav", 0, 131081)
+                PlaySound(Support.GetPath() & "\Sfx\CommandBeep.wav", 0, SND_FILENAME)
+                PlaySound(Support.GetPath() & "\Sfx\Scroll.wav", 0, SND_FILENAME Or SND_LOOP Or SND_ASYNC)
                 fraProgress.Visible = True
                 lblFile.Text = UCase(lstFileSelect.Path & "\" & lstFileSelect.Items(intFileNo))
 
@@ -214,9 +214,9 @@ Friend Class frmPackager
 
                     ElseIf strOverWrite <> "NoToAll" Then
 
-                        Call PlaySound(Support.GetPath() & "\Sfx\Question.wav", 0, 131073)
+                        Call PlaySound(Support.GetPath() & "\Sfx\Question.wav", 0, SND_FILENAME Or SND_ASYNC)
                         strOverWrite = dlgMsgBox(UCase("File " & Mid(strTempString, InStrRev(strTempString, "\") + 1) & " already exists!!!  Would you like to Overwrite???"), True)
-                        Call PlaySound(Support.GetPath() & "\Sfx\Scroll.wav", 0, 131081)
+                        Call PlaySound(Support.GetPath() & "\Sfx\Scroll.wav", 0, SND_FILENAME Or SND_LOOP Or SND_ASYNC)
 
                         If (strOverWrite = "Yes") Or (strOverWrite = "YesToAll") Then
 
@@ -237,7 +237,7 @@ Friend Class frmPackager
                 BCModProgress.Value = BCModProgress.Maximum
                 frmMainMenu.DefInstance.Refresh()
                 DefInstance.Refresh()
-                PlaySound(Support.GetPath() & "\Sfx\InstComplete.wav", 0, 131072)
+                PlaySound(Support.GetPath() & "\Sfx\InstComplete.wav", 0, SND_FILENAME)
                 If blnError = True Then
                     fsoTempFile.Flush()
                     fsoTempFile.Close()
@@ -264,7 +264,7 @@ Friend Class frmPackager
 
 lblInstall_Click_Error:
 
-        Call PlaySound(Support.GetPath() & "\Sfx\CriticalError.wav", 0, 131073)
+        Call PlaySound(Support.GetPath() & "\Sfx\CriticalError.wav", 0, SND_FILENAME Or SND_ASYNC)
 
         MsgBox("An Error Occured while trying to extract!", MsgBoxStyle.Critical)
 
@@ -299,9 +299,9 @@ lblInstall_Click_Error:
 
         If InStr(gstrBCModPath, "Foundation") Then strOverWrite = "YesToAll"
 
-        Call PlaySound(Support.GetPath() & "\Sfx\CommandBeep.wav", 0, 131072)
+        Call PlaySound(Support.GetPath() & "\Sfx\CommandBeep.wav", 0, SND_FILENAME)
 
-        Call PlaySound(Support.GetPath() & "\Sfx\Scroll.wav", 0, 131081)
+        Call PlaySound(Support.GetPath() & "\Sfx\Scroll.wav", 0, SND_FILENAME Or SND_LOOP Or SND_ASYNC)
 
         BCModProgress.Minimum = 0
         BCModProgress.Value = 0
@@ -350,9 +350,9 @@ lblInstall_Click_Error:
 
                 If strOverWrite = "YesToAll" Or strOverWrite = "NoToAll" Then
                 Else
-                    Call PlaySound(Support.GetPath() & "\Sfx\Question.wav", 0, 131073)
+                    Call PlaySound(Support.GetPath() & "\Sfx\Question.wav", 0, SND_FILENAME Or SND_ASYNC)
                     strOverWrite = dlgMsgBox(UCase("File " & Mid(strFile, InStrRev(strFile, "\") + 1) & " is a Shared File!!!  Would you like to Restore the Old one???"), True)
-                    Call PlaySound(Support.GetPath() & "\Sfx\Scroll.wav", 0, 131081)
+                    Call PlaySound(Support.GetPath() & "\Sfx\Scroll.wav", 0, SND_FILENAME Or SND_LOOP Or SND_ASYNC)
                 End If
 
                 If (strOverWrite = "Yes") Or (strOverWrite = "YesToAll") Then
@@ -368,7 +368,7 @@ lblInstall_Click_Error:
         BCModProgress.Value = BCModProgress.Maximum
         frmMainMenu.DefInstance.Refresh()
         DefInstance.Refresh()
-        Call PlaySound(Support.GetPath() & "\Sfx\ModComplete.wav", 0, 131072)
+        Call PlaySound(Support.GetPath() & "\Sfx\ModComplete.wav", 0, SND_FILENAME)
 
         frmMainMenu.DefInstance.Refresh()
         DefInstance.Refresh()
@@ -384,7 +384,7 @@ UninstallBCMod_Error:
 
     Private Sub lblExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblExit.Click
 
-        Call PlaySound(Support.GetPath() & "\Sfx\Click.wav", 0, 131089)
+        Call PlaySound(Support.GetPath() & "\Sfx\Click.wav", 0, SND_FILENAME Or SND_NOSTOP Or SND_ASYNC)
         Close()
 
     End Sub
@@ -471,7 +471,7 @@ UninstallBCMod_Error:
     End Sub
 
     Private Sub lstFileSelect_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lstFileSelect.SelectedIndexChanged
-        Call PlaySound(Support.GetPath() & "\Sfx\Click.wav", 0, 131089)
+        Call PlaySound(Support.GetPath() & "\Sfx\Click.wav", 0, SND_FILENAME Or SND_NOSTOP Or SND_ASYNC)
 
     End Sub
 
@@ -485,7 +485,7 @@ UninstallBCMod_Error:
 
         Dim intFileNo As Integer
 
-        PlaySound(Support.GetPath() & "\Sfx\CommandBeep.wav", 0, 131072)
+        PlaySound(Support.GetPath() & "\Sfx\CommandBeep.wav", 0, SND_FILENAME)
 
         dlgFileOpen.Title = "Open a BC-Mod File"
         dlgFileOpen.RestoreDirectory = True
@@ -518,7 +518,7 @@ UninstallBCMod_Error:
         End If
 
         PopulateFileList()
-        PlaySound(Support.GetPath() & "\Sfx\OverBeep.wav", 0, 131073)
+        PlaySound(Support.GetPath() & "\Sfx\OverBeep.wav", 0, SND_FILENAME Or SND_ASYNC)
 
 dlgFileOpen_Exit:
 
@@ -561,7 +561,7 @@ dlgFileOpen_Exit:
 
         Next ColumnLoop
 
-        PlaySound(Support.GetPath() & "\Sfx\OverBeep.wav", 0, 131073)
+        PlaySound(Support.GetPath() & "\Sfx\OverBeep.wav", 0, SND_FILENAME Or SND_ASYNC)
 
         Return Nothing
 

@@ -43,10 +43,9 @@ Module modGfx
 
         On Error Resume Next
 
-        ' &H20010 Or &H1 gives &H20011. For the Windows PlaySound call this means a file name, no
-        ' default sound if the file fails, and asynchronous play, so the hover does not wait for
-        ' the sound. It runs before the Select, so it also sounds for a name that no Case handles.
-        PlaySound(VB6.GetPath() & "\Sfx\OverBeep.wav", 0, &H20010 Or &H1)
+        ' Played asynchronously, so the hover does not wait for the sound. It runs before the
+        ' Select, so it also sounds for a name that no Case handles.
+        PlaySound(VB6.GetPath() & "\Sfx\OverBeep.wav", 0, SND_FILENAME Or SND_NOSTOP Or SND_ASYNC)
 
         Select Case strButton
 
@@ -97,7 +96,7 @@ Module modGfx
 
         On Error Resume Next
 
-        PlaySound(VB6.GetPath() & "\Sfx\OverBeep.wav", 0, &H20010 Or &H1)
+        PlaySound(VB6.GetPath() & "\Sfx\OverBeep.wav", 0, SND_FILENAME Or SND_NOSTOP Or SND_ASYNC)
 
         Select Case strButton
 
@@ -145,7 +144,7 @@ Module modGfx
 
         On Error Resume Next
 
-        PlaySound(VB6.GetPath() & "\Sfx\OverBeep.wav", 0, &H20010 Or &H1)
+        PlaySound(VB6.GetPath() & "\Sfx\OverBeep.wav", 0, SND_FILENAME Or SND_NOSTOP Or SND_ASYNC)
 
         Select Case strButton
 
@@ -194,7 +193,7 @@ Module modGfx
 
         On Error Resume Next
 
-        PlaySound(VB6.GetPath() & "\Sfx\OverBeep.wav", 0, &H20010 Or &H1)
+        PlaySound(VB6.GetPath() & "\Sfx\OverBeep.wav", 0, SND_FILENAME Or SND_NOSTOP Or SND_ASYNC)
 
         Select Case strButton
 
