@@ -83,7 +83,7 @@ Friend Class frmPackager
         Dim intHeadEnd As Integer
         Dim intDataStart As Integer
         Dim intEndFlag As Integer
-        Dim blnError As Boolean
+        Dim blnNewRecord As Boolean
         Dim blnTGLResult As Boolean
 
         Dim strData As String
@@ -91,7 +91,7 @@ Friend Class frmPackager
         Dim strBCModData As String
 
         Dim strBCDatabase As String
-        Dim strBCDiv As String
+        Dim strCheck As String
         Dim strOverWrite As String
 
         Dim strTempString As String
@@ -113,7 +113,7 @@ Friend Class frmPackager
                 fraProgress.Visible = True
                 lblFile.Text = UCase(lstFileSelect.Path & "\" & lstFileSelect.Items(intFileNo))
 
-                blnError = False
+                blnNewRecord = False
                 intHeadStart = 1
                 Do While intHeadStart
                     intHeadEnd = InStr(intHeadStart, gstrBCModHeader, vbNewLine)
@@ -125,13 +125,13 @@ Friend Class frmPackager
                 Loop
 
                 strTempString = gstrGamePath & "\Uninstall BC-Mods\" & Strings.Left(lstFileSelect.Items(intFileNo), Len(lstFileSelect.Items(intFileNo)) - 6) & ".UnBCMod"
-                strBCDiv = CheckIfExists(strTempString)
+                strCheck = CheckIfExists(strTempString)
 
                 DefInstance.Refresh()
-                If strBCDiv = "--> OK!" Then
-                    blnError = False
+                If strCheck = "--> OK!" Then
+                    blnNewRecord = False
                 Else
-                    blnError = True
+                    blnNewRecord = True
                     FolderCreation(gstrGamePath & "\Uninstall BC-Mods\")
                     fsoTempFile = New System.IO.StreamWriter(strTempString, False, System.Text.Encoding.Default)
 
@@ -146,7 +146,7 @@ Friend Class frmPackager
 
                         If Not InStr(strTempString, ".py") = 0 And InStr(strTempString, ".pyc") = 0 Then
                             If InStr(gstrBCModHeader, Mid(gstrBCModHeader, intHeadStart, intHeadEnd - intHeadStart) & "c") = 0 Then
-                                gstrBCModHeader = Mid(gstrBCModHeader, 1, Len(gstrBCModHeader)) & Mid(gstrBCModHeader, intHeadStart, intHeadEnd - intHeadStart) & "c" & vbNewLine
+                                gstrBCModHeader = gstrBCModHeader & Mid(gstrBCModHeader, intHeadStart, intHeadEnd - intHeadStart) & "c" & vbNewLine
                                 strBCModData = strBCModData & "PYC DUMMY" & vbNewLine & "===Next File===" & vbNewLine
                             End If
                         End If
@@ -175,7 +175,7 @@ Friend Class frmPackager
 
                     strTempString = gstrGamePath & Mid(gstrBCModHeader, intHeadStart, intHeadEnd - intHeadStart)
                     strData = Mid(gstrBCModData, intDataStart, intEndFlag - intDataStart)
-                    strBCDiv = CheckIfExists(strTempString)
+                    strCheck = CheckIfExists(strTempString)
 
                     lblFile.Text = UCase(strTempString)
                     lblPercent.Text = "SCANNING... " & Format((BCModProgress.Value / BCModProgress.Maximum * 100), "0") & "%"
@@ -183,9 +183,9 @@ Friend Class frmPackager
                     lblFile.Refresh()
                     lblPercent.Refresh()
 
-                    If blnError = True Then
+                    If blnNewRecord = True Then
 
-                        If strBCDiv = "--> OK!" Then
+                        If strCheck = "--> OK!" Then
                             fsoTempFile.Write(ReadFile(strTempString) & vbNewLine & "===Next File===" & vbNewLine)
                         Else
                             fsoTempFile.Write("***Not Shared***" & vbNewLine & "===Next File===" & vbNewLine)
@@ -198,14 +198,12 @@ Friend Class frmPackager
                     If Strings.Right(strTempString, 3) = "TGL" Then
                         WriteFile(strTempString, strData)
                         If InStr(strTempString, "\ShipTGLs\") And gblnIsBCFolder = True Then
-                            strData = "Add"
-                            blnTGLResult = AddShipTGL(strTempString, strData)
+                            blnTGLResult = AddShipTGL(strTempString, "Add")
                             If blnTGLResult = True Then
-                                strData = "Add"
-                                blnTGLResult = AddShipTGL(strTempString, strData)
+                                blnTGLResult = AddShipTGL(strTempString, "Add")
                             End If
                         End If
-                    ElseIf strBCDiv = "--> ERROR:  Missing File!!!" Or strOverWrite = "YesToAll" Then
+                    ElseIf strCheck = "--> ERROR:  Missing File!!!" Or strOverWrite = "YesToAll" Then
 
                         If strData = "PYC DUMMY" Then
                         Else
@@ -238,7 +236,7 @@ Friend Class frmPackager
                 frmMainMenu.DefInstance.Refresh()
                 DefInstance.Refresh()
                 PlaySound(Support.GetPath() & "\Sfx\InstComplete.wav", 0, SND_FILENAME)
-                If blnError = True Then
+                If blnNewRecord = True Then
                     fsoTempFile.Flush()
                     fsoTempFile.Close()
                 End If
@@ -268,7 +266,7 @@ lblInstall_Click_Error:
 
         MsgBox("An Error Occured while trying to extract!", MsgBoxStyle.Critical)
 
-        If blnError = True Then
+        If blnNewRecord = True Then
             fsoTempFile.Flush()
             fsoTempFile.Close()
 
@@ -292,9 +290,7 @@ lblInstall_Click_Error:
         Dim intDataEnd As Integer
         Dim strFile As String
         Dim strData As String
-        Dim blnError As Boolean
         Dim strOverWrite As String
-        Dim strHeader As String
         Dim strTempString As String
 
         If InStr(gstrBCModPath, "Foundation") Then strOverWrite = "YesToAll"
@@ -335,8 +331,7 @@ lblInstall_Click_Error:
             If Strings.Right(strFile, 3) = "TGL" Then
 
                 If InStr(strFile, "\ShipTGLs\") And gblnIsBCFolder = True Then
-                    strHeader = "Delete"
-                    blnError = AddShipTGL(strFile, strHeader)
+                    AddShipTGL(strFile, "Delete")
                 End If
 
                 DeleteFile(strFile)
@@ -595,23 +590,20 @@ dlgFileOpen_Exit:
     Private Sub lstBCMod_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lstBCMod.MouseUp
 
         Dim intFileNo As Integer
-        Dim intLeftCount As Integer
+        Dim intSelectedNo As Integer
         Dim intDataStart As Integer
         Dim intDataEnd As Integer
 
-        Dim strPathCheck As String
-        Dim strFile As String
+        Dim strFolder As String
+        Dim strCheck As String
         Dim strPath As String
         Dim strData As String
         Dim strGamePath As String
 
-        Dim arruffFiles() As String
+        Dim strFiles() As String
 
-        Dim blnError As Boolean
+        ReDim strFiles(lstBCMod.SelectedItems.Count - 1)
 
-        ReDim arruffFiles(lstBCMod.SelectedItems.Count - 1)
-
-        blnError = True
         strGamePath = gstrGamePath
         gstrGamePath = Support.GetPath() & "\Temp"
 
@@ -619,23 +611,23 @@ dlgFileOpen_Exit:
 
         For intFileNo = 0 To lstBCMod.Items.Count - 1
             intDataEnd = InStr(intDataStart, gstrBCModData, "===Next File===") - 2
-            If lstBCMod.Items(intFileNo).Selected = blnError Then
-                arruffFiles(intLeftCount) = gstrGamePath & lstBCMod.Items(intFileNo).SubItems(1).Text & lstBCMod.Items(intFileNo).Text
-                strFile = CheckIfExists(arruffFiles(intLeftCount))
+            If lstBCMod.Items(intFileNo).Selected Then
+                strFiles(intSelectedNo) = gstrGamePath & lstBCMod.Items(intFileNo).SubItems(1).Text & lstBCMod.Items(intFileNo).Text
+                strCheck = CheckIfExists(strFiles(intSelectedNo))
 
-                If strFile = "--> ERROR:  Missing File!!!" And IsInsideFolder(gstrGamePath, arruffFiles(intLeftCount)) Then
-                    strPathCheck = gstrGamePath & lstBCMod.Items(intFileNo).SubItems(1).Text
-                    FolderCreation(strPathCheck)
+                If strCheck = "--> ERROR:  Missing File!!!" And IsInsideFolder(gstrGamePath, strFiles(intSelectedNo)) Then
+                    strFolder = gstrGamePath & lstBCMod.Items(intFileNo).SubItems(1).Text
+                    FolderCreation(strFolder)
                     strPath = lstFileSelect.Path & "\" & lstFileSelect.Items(lstFileSelect.SelectedIndex)
                     strData = Mid(gstrBCModData, intDataStart, intDataEnd - intDataStart)
-                    WriteFile(arruffFiles(intLeftCount), strData)
+                    WriteFile(strFiles(intSelectedNo), strData)
                 End If
-                intLeftCount = intLeftCount + 1
+                intSelectedNo = intSelectedNo + 1
             End If
             intDataStart = intDataEnd + 19
         Next
 
-        dobjFileData.SetData(DataFormats.FileDrop, True, arruffFiles)
+        dobjFileData.SetData(DataFormats.FileDrop, True, strFiles)
 
         gstrGamePath = strGamePath
 
