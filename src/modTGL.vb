@@ -20,9 +20,6 @@ Module modTGL
 		
 		TGL = New TGLLib.TGLFile
 		
-		quickBattleTGL = New TGLLib.TGLFile
-		TGL = New TGLLib.TGLFile
-		
 		'UPGRADE_NOTE: Object shipTGL may not be destroyed until it is garbage collected. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"'
 		shipTGL = New TGLLib.TGLFile
 		'UPGRADE_NOTE: Object quickBattleTGL may not be destroyed until it is garbage collected. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"'
