@@ -74,9 +74,6 @@ Friend Class frmOptions
 	
 	Private Sub lblSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lblSave.Click
 		Dim strFolder As String
-		Dim blnDefaultClicked As Boolean
-		
-		blnDefaultClicked = True
 		
 		Select Case chkSoundFX.CheckState
 			Case System.Windows.Forms.CheckState.Checked
@@ -90,7 +87,7 @@ Friend Class frmOptions
 		strFolder = lstDir.DirList(lstDir.DirListIndex)
 		' Default and custom folders are kept under separate keys, so switching the radio buttons
 		' later brings back each mode's own folder.
-		If rdoFolder1.Checked = blnDefaultClicked Then
+		If rdoFolder1.Checked Then
 			SaveSetting("BC-Mod Installer", "Settings", "FolderType", "Default")
 			SaveSetting("BC-Mod Installer", "Settings", "GamePath", strFolder)
 		Else
@@ -113,7 +110,7 @@ Friend Class frmOptions
 		' A bad stored value or an unreachable game path must not stop the window from opening.
 		On Error Resume Next
 		
-		Dim strBCFolder As String
+		Dim strFolderType As String
 		
 		frmMainMenu.DefInstance.Panel.Visible = True
 		
@@ -133,8 +130,8 @@ Friend Class frmOptions
 		
 		lstDrive.Drive = gstrGamePath
 		lstDir.Path = gstrGamePath
-		strBCFolder = GetSetting("BC-Mod Installer", "Settings", "FolderType", "Default")
-		If strBCFolder = "Default" Then
+		strFolderType = GetSetting("BC-Mod Installer", "Settings", "FolderType", "Default")
+		If strFolderType = "Default" Then
 			rdoFolder1.Checked = True
 			lblFolder.Text = "EXTRACT TO DEFAULT BC FOLDER"
 		Else
