@@ -61,7 +61,6 @@ Friend Class frmMainMenu
 		Dim y As Short
 		Dim blnMove As Boolean
 		
-		blnMove = True
 		Randomize()
 		For y = 0 To 6
 			blnMove = CBool(Int(2 * Rnd))
@@ -204,7 +203,6 @@ Friend Class frmMainMenu
 			' Moves the parent frmMain, not this form, by the pointer's offset from the press
 			' point: pressing at (100,50) and moving to (110,45) shifts it by (+10,-5).
 			NP.X = LP.X + (e.X - m_MouseDownX)
-			LP = frmMain.DefInstance.Location
 			NP.Y = LP.Y + (e.Y - m_MouseDownY)
 			frmMain.DefInstance.Location = NP
 		End If

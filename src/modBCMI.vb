@@ -239,10 +239,7 @@ Public Function LoadSettings() As Object
 
     If gstrBCModPath <> "" Then
 
-        With frmMainMenu.DefInstance
-            frmPackager.DefInstance.Show()
-        End With
-            
+        frmPackager.DefInstance.Show()
     End If
 
     PlaySound(GetPath() & "\Sfx\SystemsOnline.wav", 0, SND_FILENAME Or SND_ASYNC)
@@ -250,14 +247,12 @@ Public Function LoadSettings() As Object
 End Function
 
 Public Function GotoWeb() As Object
-    Dim result As Integer
     ' A null verb runs the default action for the URL, normally the default browser.
-    result = ShellExecute(0, vbNullString, strURL, vbNullString, "C:\", SW_SHOWNORMAL)
+    ShellExecute(0, vbNullString, strURL, vbNullString, "C:\", SW_SHOWNORMAL)
 End Function
 
 Public Function SendEmail() As Object
-    Dim result As Integer
-    result = ShellExecute(0, vbNullString, "mailto:" & strEmail, vbNullString, "C:\", SW_SHOWNORMAL)
+    ShellExecute(0, vbNullString, "mailto:" & strEmail, vbNullString, "C:\", SW_SHOWNORMAL)
 End Function
 
 Public Function dlgMsgBox(ByVal strMessage As String, ByVal blnAll As Boolean) As String
