@@ -200,7 +200,7 @@ Friend Class frmPackager
                         If InStr(strTempString, "\ShipTGLs\") And gblnIsBCFolder = True Then
                             blnTGLResult = AddShipTGL(strTempString, "Add")
                             If blnTGLResult = True Then
-                                blnTGLResult = AddShipTGL(strTempString, "Add")
+                                AddShipTGL(strTempString, "Add")
                             End If
                         End If
                     ElseIf strCheck = "--> ERROR:  Missing File!!!" Or strOverWrite = "YesToAll" Then
